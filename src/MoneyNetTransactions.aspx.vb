@@ -107,6 +107,10 @@ Public Class MoneyNetTransaction
         End Try
     End Sub
 
+    Private Sub MoneyNetTransaction_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If Not IsPostBack Then BindAccountGrid()
+    End Sub
+
     Public Sub BindAccountGrid()
         Dim proxy As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient()
         Dim result As DataSet
@@ -114,6 +118,7 @@ Public Class MoneyNetTransaction
         result = proxy.GetHdAccountsAndMenus(SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
         uxAccoutDetailsGrid.DataSource = result.Tables("Account")
         uxAccoutDetailsGrid.DataBind()
+        uxAccoutDetailsGrid.Parent.Visible = uxAccoutDetailsGrid.Rows.Count > 0
         Dim vrradiobutton As RadioButton = CType(uxAccoutDetailsGrid.Rows(0).Cells(0).FindControl("uxselectrdo"), RadioButton)
 
     End Sub
