@@ -32,7 +32,13 @@ Public Class MoneyNetTransaction
             Dim result As DataSet
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.MoneyNetClient()
             result = Nothing
-            result = proxy.LoadMoneyNetTransaction(SessionHelper.User.UserId, Me.GenerateXMLForFilter().ToString())
+            Try
+                result = proxy.LoadMoneyNetTransaction(SessionHelper.User.UserId, Me.GenerateXMLForFilter().ToString())
+                proxy.Close()
+            Catch
+                proxy.Abort()
+                Throw
+            End Try
             ' A result with no tables or no rows is treated as not found.
             If result.Tables.Count > 0 AndAlso result.Tables(0).Rows.Count > 0 Then
                 uxMNTrView.DataSource = result
@@ -116,10 +122,13 @@ Public Class MoneyNetTransaction
         Dim result As DataSet
         ' If ParentLoginId is missing from the session, CInt turns it into 0.
         result = proxy.GetHdAccountsAndMenus(SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
+        proxy.Close()
         uxAccoutDetailsGrid.DataSource = result.Tables("Account")
         uxAccoutDetailsGrid.DataBind()
         uxAccoutDetailsGrid.Parent.Visible = uxAccoutDetailsGrid.Rows.Count > 0
-        Dim vrradiobutton As RadioButton = CType(uxAccoutDetailsGrid.Rows(0).Cells(0).FindControl("uxselectrdo"), RadioButton)
+        If uxAccoutDetailsGrid.Rows.Count > 0 Then
+            Dim vrradiobutton As RadioButton = CType(uxAccoutDetailsGrid.Rows(0).Cells(0).FindControl("uxselectrdo"), RadioButton)
+        End If
 
     End Sub
 

@@ -1,11 +1,23 @@
 ' Stand-in for the client of the help-desk web service, whose server can't be had here: the proxy
 ' classes with the two methods that the page calls, doing the service's work on the data file that
 ' the web.config setting "HelpDesk.DataFile" names (stubs/HelpDeskData.xml, relative to the site).
+' They open no channel, so their Close and Abort have nothing to release.
 Imports System.Web.Configuration
 
 Namespace MelleLio.WsHelpDesk.Proxy
 
+    Public MustInherit Class ServiceClient
+
+        Public Sub Close()
+        End Sub
+
+        Public Sub Abort()
+        End Sub
+
+    End Class
+
     Public Class AuthenticationClient
+        Inherits ServiceClient
 
         ''' <summary>
         ''' The user's accounts in the table "Account".
@@ -24,6 +36,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
     End Class
 
     Public Class MoneyNetClient
+        Inherits ServiceClient
 
         ''' <summary>
         ''' The user's wire transfers whose date falls within the filter's dates. The filter reads

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Uses the served page as a browser does: a GET, then postbacks that carry the page's hidden
 ''' fields and the session cookie. SITE_URL names the site (test.sh serves it). The site's user is
-''' user 1 of stubs/HelpDeskData.xml.
+''' user 1 of stubs/HelpDeskData.xml; NO_ACCOUNTS_SITE_URL names the same site signed in as user 3.
 ''' </summary>
 Public Class MoneyNetTransactionTests
 
@@ -58,6 +58,10 @@ Public Class MoneyNetTransactionTests
         Assert.Contains(">0101-2000-1001<", page)
         Assert.Contains(">0101-3000-1002<", page)
         Assert.DoesNotContain("0202-2000-2001", page)
+        ' User 3 has no accounts: the page opens with no account list.
+        page = New HttpClient().GetStringAsync(If(Environment.GetEnvironmentVariable("NO_ACCOUNTS_SITE_URL"), "http://127.0.0.1:8082") & "/MoneyNetTransaction.aspx").Result
+        Assert.Contains("value=""Disply""", page)
+        Assert.DoesNotContain("uxselectrdo", page)
     End Sub
 
     <Fact>
