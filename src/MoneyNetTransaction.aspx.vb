@@ -103,7 +103,6 @@ Public Class MoneyNetTransaction
     End Property
 
     Private Sub MoneyNetTransaction_Init(sender As Object, e As EventArgs) Handles Me.Init
-        Dim strQuery As String = String.Empty
         Try
             Response.Cache.SetCacheability(HttpCacheability.Server)
             Response.Cache.SetAllowResponseInBrowserHistory(False)
@@ -126,18 +125,12 @@ Public Class MoneyNetTransaction
         uxAccoutDetailsGrid.DataSource = result.Tables("Account")
         uxAccoutDetailsGrid.DataBind()
         uxAccoutDetailsGrid.Parent.Visible = uxAccoutDetailsGrid.Rows.Count > 0
-        If uxAccoutDetailsGrid.Rows.Count > 0 Then
-            Dim vrradiobutton As RadioButton = CType(uxAccoutDetailsGrid.Rows(0).Cells(0).FindControl("uxselectrdo"), RadioButton)
-        End If
-
     End Sub
 
     Public Sub checked_changed()
         Try
             Page.Master.FindControl("uxMessageBoardDiv").Visible = False
             Dim vprow As Integer
-
-            Dim ds As New DataSet
 
             Dim radio As RadioButton
 
@@ -152,16 +145,16 @@ Public Class MoneyNetTransaction
 
                 vraccount = CType(uxAccoutDetailsGrid.Rows(vprow).Cells(0).FindControl("hidgridaccountId"), HiddenField)
 
-                vpintOrgid = CType(Convert.ToInt64(Convert.ToInt32(uxAccoutDetailsGrid.DataKeys(vprow)("OrgElementId"))), Integer)
+                vpintOrgid = Convert.ToInt32(uxAccoutDetailsGrid.DataKeys(vprow)("OrgElementId"))
 
                 If radio.Checked = True Then
                     uxMNTrView.DataSource = Nothing
                     uxMNTrView.DataBind()
 
                     ' Only the row whose radio button is checked stores its account and org IDs.
-                    ViewState.Add("AccountId", (TryCast(Me.uxAccoutDetailsGrid.Rows(vprow).Cells(0).FindControl("hidgridaccountId"), HiddenField).Value))
+                    ViewState.Add("AccountId", vraccount.Value)
 
-                    ViewState.Add("OrgID", Convert.ToInt64(Convert.ToInt32(uxAccoutDetailsGrid.DataKeys(vprow)("OrgElementId"))))
+                    ViewState.Add("OrgID", CLng(vpintOrgid))
 
                 End If
 
