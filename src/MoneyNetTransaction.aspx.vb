@@ -2,14 +2,9 @@ Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Text
-Imports Pelravia.UserControls
-Imports System.Security.Cryptography
 Imports Pelravia.Framework
-Imports System.Drawing.Printing
-Imports System.Web.HttpServerUtility
 Imports System.Web.SessionState
 Imports MelleLio.WsHelpDesk.Proxy
-Imports Pelravia.Bank
 
 Public Class MoneyNetTransaction
     Inherits System.Web.UI.Page
